@@ -202,7 +202,7 @@ Public Class frmReports
             Panel3.Visible = True
             DtpFromDate.Value = Date.Today
             ' DtpToTime is not set here, so it keeps the time the picker was created with.
-            dtpFromTime.Text = "12:00 AM"
+            dtpFromTime.Text = "12:00:00 AM"
             DtpToDate.Value = Date.Today
             Dim pt1 As New Point(350, 22)
             Dim pt2 As New Point(12, 131)
@@ -239,7 +239,7 @@ Public Class frmReports
         ' The From date moves first, and the To date is then copied from it to give a single whole
         ' day.
         DtpFromDate.Value = DtpFromDate.Value.AddDays(-1)
-        dtpFromTime.Text = "12:00 AM"
+        dtpFromTime.Text = "12:00:00 AM"
         DtpToDate.Value = DtpFromDate.Value
         DtpToTime.Text = "11:59:59 PM"
         generateReport()
@@ -247,7 +247,7 @@ Public Class frmReports
 
     Private Sub btnToday_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnToday.Click
         DtpFromDate.Value = Date.Today
-        dtpFromTime.Text = "12:00 AM"
+        dtpFromTime.Text = "12:00:00 AM"
         DtpToDate.Value = Date.Today
         DtpToTime.Text = "11:59:59 PM"
         generateReport()
@@ -255,7 +255,7 @@ Public Class frmReports
 
     Private Sub BtnNextDay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNextDay.Click
         DtpFromDate.Value = DtpFromDate.Value.AddDays(1)
-        dtpFromTime.Text = "12:00 AM"
+        dtpFromTime.Text = "12:00:00 AM"
         DtpToDate.Value = DtpFromDate.Value
         DtpToTime.Text = "11:59:59 PM"
         generateReport()
