@@ -158,7 +158,7 @@ Public Class frmReports
                     LastValue = dr(FieldName)
                     ' Single quotes are doubled so names with apostrophes do not break the filter
                     ' expression.
-                    dt.Rows.Add(New Object() {LastValue, SourceTable.Select(FieldName + "='" & Replace(LastValue.ToString(), "'", "''") & "'").Length})
+                    dt.Rows.Add(New Object() {LastValue, SourceTable.Select(FieldName + "='" & Replace(LastValue.ToString(), "'", "''") & "' And DateTime >= '" + s + "'  And DateTime <= '" + s1 + "'").Length})
                 End If
             Next
         Else
