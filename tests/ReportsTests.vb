@@ -29,18 +29,23 @@ Public Class ReportsTests
         Return IO.File.ReadAllText(Application.StartupPath & "/temp.htm")
     End Function
 
+    ' Runs the report from one date and time to another, set in the four pickers, with Show Report.
+    Private Shared Sub ShowReport(ByVal fromTime As Date, ByVal toTime As Date)
+        Using f As New frmReports
+            f.Show()
+            f.DtpFromDate.Value = fromTime.Date
+            f.dtpFromTime.Value = fromTime
+            f.DtpToDate.Value = toTime.Date
+            f.DtpToTime.Value = toTime
+            f.BtnReport.PerformClick()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ApplicationUsageListsEachApplicationOfTheRangeWithItsTimeAndShare()
         WriteLogs(day.AddDays(-1).AddHours(9), "Notepad", day.AddDays(-1).AddHours(9.5), "Notepad",
                   day.AddHours(8), "Bob's <Editor>", day.AddHours(8.2), "Notepad", Today.AddMinutes(1), "Calc")
-        Using f As New frmReports
-            f.Show()
-            f.DtpFromDate.Value = day.AddDays(-1)
-            f.dtpFromTime.Value = day
-            f.DtpToDate.Value = day
-            f.DtpToTime.Value = day.AddSeconds(86399)
-            f.BtnReport.PerformClick()
-        End Using
+        ShowReport(day.AddDays(-1), day.AddSeconds(86399))
         Assert.Contains("<tr><td>Bob&#39;s &lt;Editor&gt;</td><td>00:10</td><td>25%</td></tr>" &
                         "<tr><td>Notepad</td><td>00:30</td><td>75%</td></tr><tr><td class='brdr'", TempHtm())
         Assert.Contains("Total Hours Spent= 0:40<", TempHtm())
@@ -49,14 +54,7 @@ Public Class ReportsTests
     <Fact>
     Public Sub ApplicationUsageCountsOnlyTheSnapshotsInsideTheTimeWindow()
         WriteLogs(day.AddHours(9), "Notepad", day.AddHours(10.5), "Notepad", day.AddHours(10.6), "Calc")
-        Using f As New frmReports
-            f.Show()
-            f.DtpFromDate.Value = day
-            f.dtpFromTime.Value = day.AddHours(10)
-            f.DtpToDate.Value = day
-            f.DtpToTime.Value = day.AddHours(11)
-            f.BtnReport.PerformClick()
-        End Using
+        ShowReport(day.AddHours(10), day.AddHours(11))
         Assert.Contains("<tr><td>Calc</td><td>00:10</td><td>50%</td></tr><tr><td>Notepad</td><td>00:10</td><td>50%</td></tr>", TempHtm())
         Assert.Contains("Total Hours Spent= 0:20<", TempHtm())
     End Sub
