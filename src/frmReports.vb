@@ -169,7 +169,7 @@ Public Class frmReports
             Dim s1 As String = CStr(DtpToDate.Value.ToString("yyyy-MM-dd")) & " " & "23:59:59"
             Dim LastValue As Object = Nothing
             For Each dr As DataRow In SourceTable.Select("DateTime>='" + s + "'  And DateTime<='" + s1 + "'", "DateTime")
-                If LastValue IsNot Nothing AndAlso ColumnEqual(LastValue, CDate(dr("DateTime")).ToString("yyyy-MM-dd")) Then
+                If LastValue IsNot Nothing AndAlso ColumnEqual(LastValue, CDate(dr("DateTime")).ToShortDateString) Then
                     Continue For
                 End If
                 LastValue = CDate(dr("DateTime")).ToShortDateString

@@ -92,6 +92,12 @@ Public Class ReportsTests
         WriteLogs(Today.AddDays(-3).AddHours(9), "Notepad", Today.AddDays(-3).AddHours(15), "Calc", Today, "Notepad")
         Using f As New frmReports
             f.Show()
+            ' Two snapshots of one day make one row for that day.
+            Dim snaps As New DataTable
+            snaps.Columns.Add("DateTime", GetType(Date))
+            snaps.Rows.Add(Today.AddHours(9))
+            snaps.Rows.Add(Today.AddHours(10))
+            Assert.Equal(1, f.SelectDistinct("Report", snaps, "DateTime").Rows.Count)
         End Using
         Dim report As String = TempHtm()
         For i As Integer = -7 To 0
