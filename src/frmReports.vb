@@ -51,10 +51,10 @@ Public Class frmReports
             Dim durPer As Integer
             For Each dr As DataRow In combDt.Rows
                 dur = dr("CountOfSnapID") * Interval
-                durHour = Math.Floor(dur / 3600)
+                durHour = CInt(dur / 60) \ 60
                 ' The Double result is rounded to Integer with ties to even, so 90 s gives 2
-                ' minutes and 150 s also gives 2.
-                durMin = (dur Mod 3600) / 60
+                ' minutes and 150 s also gives 2; 3570 s rounds up to 1:00.
+                durMin = CInt(dur / 60) Mod 60
                 ' Share of the total, rounded, so 1800 of 7200 s gives 25; rounded shares need not
                 ' add up to 100.
                 durPer = (dur / totalhours) * 100
@@ -62,8 +62,8 @@ Public Class frmReports
                 ' HTML.
                 strTR += "<tr><td>" & System.Net.WebUtility.HtmlEncode(Convert.ToString(dr("ActiveAppName"))) & "</td><td>" & GetTwoDigits(durHour) & ":" & GetTwoDigits(durMin) & "</td><td>" & durPer & "%</td></tr>"
             Next
-            hours = Math.Floor(totalhours / 3600)
-            mins = ((totalhours Mod 3600) / 60)
+            hours = CInt(totalhours / 60) \ 60
+            mins = CInt(totalhours / 60) Mod 60
             If ((mins / 10) >= 1) Then
                 s = CStr(mins)
             Else
@@ -105,8 +105,8 @@ Public Class frmReports
                     If dr("snapdate") = dt Then
                         dur = dr("CountOfSnapID") * Interval
                         totalhours += dur
-                        durHour = Math.Floor(dur / 3600)
-                        durMin = (dur Mod 3600) / 60
+                        durHour = CInt(dur / 60) \ 60
+                        durMin = CInt(dur / 60) Mod 60
 
                         strTR += "<tr><td>" & dr("snapdate") & "</td><td>" & GetTwoDigits(durHour) & ":" & GetTwoDigits(durMin) & "</td></tr>"
                         foundDt = True
@@ -118,8 +118,8 @@ Public Class frmReports
                     strTR += "<tr><td>" & dt & "</td><td>00:00</td></tr>"
                 End If
             Next
-            hours = Math.Floor(totalhours / 3600)
-            mins = ((totalhours Mod 3600) / 60)
+            hours = CInt(totalhours / 60) \ 60
+            mins = CInt(totalhours / 60) Mod 60
             If ((mins / 10) >= 1) Then
                 s = CStr(mins)
             Else
