@@ -53,7 +53,7 @@ Public Class frmReports
                 dur = dr("CountOfSnapID") * Interval
                 durHour = CInt(dur / 60) \ 60
                 ' The Double result is rounded to Integer with ties to even, so 90 s gives 2
-                ' minutes and 150 s also gives 2; 3570 s rounds up to 1:00.
+                ' minutes and 150 s also gives 2.
                 durMin = CInt(dur / 60) Mod 60
                 ' Share of the total, rounded, so 1800 of 7200 s gives 25; rounded shares need not
                 ' add up to 100.
