@@ -9,7 +9,7 @@ Public Class frmReports
         Dim strTR As String = ""
         Dim d As Date
 
-        Dim totalhours As Integer = 0
+        Dim totalSeconds As Integer = 0
         Dim hours As Integer = 0
         Dim mins As Integer = 0
         Dim s As String
@@ -19,10 +19,10 @@ Public Class frmReports
         While d <= DtpToDate.Value
             ' One folder per day named day_month_year without zero padding, so day 5 of month 3
             ' reads "5_3_<year>\log.dat". Days without a file are skipped.
-            Dim s2 As String = SaveLocation + "\" + CStr(d.Day) + "_" + CStr(d.Month) + "_" + CStr(d.Year) + "\log.dat"
-            If System.IO.File.Exists(s2) Then
+            Dim logFile As String = SaveLocation + "\" + CStr(d.Day) + "_" + CStr(d.Month) + "_" + CStr(d.Year) + "\log.dat"
+            If System.IO.File.Exists(logFile) Then
                 Dim dsTemp As New DataSet
-                dsTemp.ReadXml(s2)
+                dsTemp.ReadXml(logFile)
                 ' Merge appends each day's rows into one table, so later steps see the whole range
                 ' at once.
                 combDt.Merge(dsTemp.Tables(0))
@@ -42,7 +42,7 @@ Public Class frmReports
             For Each dr As DataRow In combDt.Rows
                 ' Snapshot count times Interval gives seconds, since the results are divided by
                 ' 3600 for hours; 120 snapshots at 30 gives 3600, one hour.
-                totalhours += dr("CountOfSnapID") * Interval
+                totalSeconds += dr("CountOfSnapID") * Interval
             Next
 
             Dim dur As Integer
@@ -57,13 +57,13 @@ Public Class frmReports
                 durMin = CInt(dur / 60) Mod 60
                 ' Share of the total, rounded, so 1800 of 7200 s gives 25; rounded shares need not
                 ' add up to 100.
-                durPer = (dur / totalhours) * 100
+                durPer = (dur / totalSeconds) * 100
                 ' Application names come from the log files and are encoded before going into the
                 ' HTML.
                 strTR += "<tr><td>" & System.Net.WebUtility.HtmlEncode(Convert.ToString(dr("ActiveAppName"))) & "</td><td>" & GetTwoDigits(durHour) & ":" & GetTwoDigits(durMin) & "</td><td>" & durPer & "%</td></tr>"
             Next
-            hours = CInt(totalhours / 60) \ 60
-            mins = CInt(totalhours / 60) Mod 60
+            hours = CInt(totalSeconds / 60) \ 60
+            mins = CInt(totalSeconds / 60) Mod 60
             If ((mins / 10) >= 1) Then
                 s = CStr(mins)
             Else
@@ -104,7 +104,7 @@ Public Class frmReports
                     ' that same format.
                     If dr("snapdate") = dt Then
                         dur = dr("CountOfSnapID") * Interval
-                        totalhours += dur
+                        totalSeconds += dur
                         durHour = CInt(dur / 60) \ 60
                         durMin = CInt(dur / 60) Mod 60
 
@@ -118,8 +118,8 @@ Public Class frmReports
                     strTR += "<tr><td>" & dt & "</td><td>00:00</td></tr>"
                 End If
             Next
-            hours = CInt(totalhours / 60) \ 60
-            mins = CInt(totalhours / 60) Mod 60
+            hours = CInt(totalSeconds / 60) \ 60
+            mins = CInt(totalSeconds / 60) Mod 60
             If ((mins / 10) >= 1) Then
                 s = CStr(mins)
             Else
@@ -144,7 +144,7 @@ Public Class frmReports
         Dim dt As New DataTable(TableName)
         If ReportName = "Application Usage Report" Then
             dt.Columns.Add(FieldName, SourceTable.Columns(FieldName).DataType)
-            dt.Columns.Add("Countofsnapid")
+            dt.Columns.Add("CountOfSnapID")
 
 
             Dim s As String = CStr(DtpFromDate.Value.ToString("yyyy-MM-dd")) & " " & CStr(dtpFromTime.Value.Hour) & ":" & CStr(dtpFromTime.Value.Minute) & ":" & CStr(dtpFromTime.Value.Second)
