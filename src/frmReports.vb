@@ -147,28 +147,28 @@ Public Class frmReports
             dt.Columns.Add("CountOfSnapID")
 
 
-            Dim s As String = CStr(DtpFromDate.Value.ToString("yyyy-MM-dd")) & " " & CStr(dtpFromTime.Value.Hour) & ":" & CStr(dtpFromTime.Value.Minute) & ":" & CStr(dtpFromTime.Value.Second)
-            Dim s1 As String = CStr(DtpToDate.Value.ToString("yyyy-MM-dd")) & " " & CStr(DtpToTime.Value.Hour) & ":" & CStr(DtpToTime.Value.Minute) & ":" & CStr(DtpToTime.Value.Second)
+            Dim fromText As String = DtpFromDate.Value.ToString("yyyy-MM-dd") & " " & dtpFromTime.Value.Hour & ":" & dtpFromTime.Value.Minute & ":" & dtpFromTime.Value.Second
+            Dim toText As String = DtpToDate.Value.ToString("yyyy-MM-dd") & " " & DtpToTime.Value.Hour & ":" & DtpToTime.Value.Minute & ":" & DtpToTime.Value.Second
 
             Dim LastValue As Object = Nothing
-            For Each dr As DataRow In SourceTable.Select("DateTime >= '" + s + "'  And DateTime <= '" + s1 + "'", FieldName)
+            For Each dr As DataRow In SourceTable.Select("DateTime >= '" + fromText + "'  And DateTime <= '" + toText + "'", FieldName)
                 ' Rows arrive sorted by FieldName, so equal values are adjacent and each value
                 ' yields one row.
                 If LastValue Is Nothing OrElse Not (ColumnEqual(LastValue, dr(FieldName))) Then
                     LastValue = dr(FieldName)
                     ' Single quotes are doubled so names with apostrophes do not break the filter
                     ' expression.
-                    dt.Rows.Add(New Object() {LastValue, SourceTable.Select(FieldName + "='" & Replace(LastValue.ToString(), "'", "''") & "' And DateTime >= '" + s + "'  And DateTime <= '" + s1 + "'").Length})
+                    dt.Rows.Add(New Object() {LastValue, SourceTable.Select(FieldName + "='" & Replace(LastValue.ToString(), "'", "''") & "' And DateTime >= '" + fromText + "'  And DateTime <= '" + toText + "'").Length})
                 End If
             Next
         Else
             dt.Columns.Add("snapdate")
             dt.Columns.Add("CountOfSnapID")
             ' This mode uses whole days and ignores the time pickers, which are hidden for it.
-            Dim s As String = CStr(DtpFromDate.Value.ToString("yyyy-MM-dd")) & " " & "00:00:00"
-            Dim s1 As String = CStr(DtpToDate.Value.ToString("yyyy-MM-dd")) & " " & "23:59:59"
+            Dim fromText As String = DtpFromDate.Value.ToString("yyyy-MM-dd") & " 00:00:00"
+            Dim toText As String = DtpToDate.Value.ToString("yyyy-MM-dd") & " 23:59:59"
             Dim LastValue As Object = Nothing
-            For Each dr As DataRow In SourceTable.Select("DateTime>='" + s + "'  And DateTime<='" + s1 + "'", "DateTime")
+            For Each dr As DataRow In SourceTable.Select("DateTime>='" + fromText + "'  And DateTime<='" + toText + "'", "DateTime")
                 If LastValue IsNot Nothing AndAlso ColumnEqual(LastValue, CDate(dr("DateTime")).ToShortDateString) Then
                     Continue For
                 End If
