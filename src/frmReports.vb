@@ -204,16 +204,11 @@ Public Class frmReports
             ' DtpToTime is not set here, so it keeps the time the picker was created with.
             dtpFromTime.Text = "12:00:00 AM"
             DtpToDate.Value = Date.Today
-            Dim pt1 As New Point(350, 22)
-            Dim pt2 As New Point(12, 131)
-            Panel2.Location = pt1
-            WebBrowser1.Location = pt2
+            Panel2.Location = New Point(350, 22)
+            WebBrowser1.Location = New Point(12, 131)
             lblHead.Text = "Application Usage Report"
             Me.Text = "Landaren SnapLogger Application Usage Report"
-            Dim s As New Size
-            s.Height = 538
-            s.Width = 500
-            Me.Size = s
+            Me.Size = New Size(500, 538)
         Else
             DtpFromDate.Value = Date.Today.AddDays(-7)
             DtpToDate.Value = Date.Today
@@ -223,10 +218,7 @@ Public Class frmReports
             WebBrowser1.Location = Panel3.Location
             lblHead.Text = "Active Computer Hours Report"
             Me.Text = "Landaren SnapLogger Active Computer Hours Report"
-            Dim s As New Size
-            s.Height = 500
-            s.Width = 500
-            Me.Size = s
+            Me.Size = New Size(500, 500)
         End If
         generateReport()
     End Sub
@@ -268,8 +260,8 @@ Public Class frmReports
         Dim s As String
         s = n.ToString
         If s.Length = 1 Then
-            Return "0" + n.ToString
+            Return "0" + s
         End If
-        Return n
+        Return s
     End Function
 End Class
