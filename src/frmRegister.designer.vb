@@ -25,7 +25,7 @@ Partial Class frmRegister
         Me.Label1 = New System.Windows.Forms.Label
         Me.txtName = New System.Windows.Forms.TextBox
         Me.Label3 = New System.Windows.Forms.Label
-        Me.Button2 = New System.Windows.Forms.Button
+        Me.btnClose = New System.Windows.Forms.Button
         Me.txtRegNo = New System.Windows.Forms.MaskedTextBox
         Me.btnBuyNow = New System.Windows.Forms.Button
         Me.btnRegister = New System.Windows.Forms.Button
@@ -84,14 +84,14 @@ Partial Class frmRegister
         Me.Label3.TabIndex = 5
         Me.Label3.Text = "Registration Number"
         '
-        'Button2
+        'btnClose
         '
-        Me.Button2.Location = New System.Drawing.Point(335, 296)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(133, 29)
-        Me.Button2.TabIndex = 4
-        Me.Button2.Text = "&Close"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.btnClose.Location = New System.Drawing.Point(335, 296)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(133, 29)
+        Me.btnClose.TabIndex = 4
+        Me.btnClose.Text = "&Close"
+        Me.btnClose.UseVisualStyleBackColor = True
         '
         'txtRegNo
         '
@@ -147,7 +147,7 @@ Partial Class frmRegister
         Me.ClientSize = New System.Drawing.Size(488, 339)
         Me.Controls.Add(Me.txtRegNo)
         Me.Controls.Add(Me.btnBuyNow)
-        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.btnClose)
         Me.Controls.Add(Me.btnRegister)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.txtName)
@@ -174,7 +174,7 @@ Partial Class frmRegister
     Friend WithEvents txtName As System.Windows.Forms.TextBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents btnRegister As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
     Friend WithEvents btnBuyNow As System.Windows.Forms.Button
     Friend WithEvents txtRegNo As System.Windows.Forms.MaskedTextBox
 End Class

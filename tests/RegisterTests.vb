@@ -11,7 +11,7 @@ Public Class Modals
         AddHandler t.Tick, Sub()
                                If Application.OpenForms.Count = 0 Then Return
                                Dim f As Form = Application.OpenForms(Application.OpenForms.Count - 1)
-                               If TypeOf f Is frmRegister Then CType(f, frmRegister).Button2.PerformClick() Else f.Close()
+                               If TypeOf f Is frmRegister Then CType(f, frmRegister).btnClose.PerformClick() Else f.Close()
                            End Sub
         t.Start()
         Return t
